@@ -9,6 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class bloodbank_monthlyinputview_aspx
         Inherits Global.BloodBank_MonthlyInputView
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
@@ -675,7 +676,6 @@ Namespace ASP
             Me.UPDpanel = __ctrl
             __ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control8))
             __ctrl.ID = "UPDpanel"
-            CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width : 100%; height: 100%; box-sizing: border-box;")
             Return __ctrl
         End Function
 
