@@ -171,8 +171,8 @@ Partial Public Class BloodBank_MonthlyInputView
     End Sub
 
     Protected Sub btnRptrClear_Click(sender As Object, e As EventArgs) Handles btnRptrClear.Click
-        ' This only empties the box and does not reload the list.
         txtReportID.Value = ""
+        fillExistingMIs()
     End Sub
 
 
