@@ -22,7 +22,7 @@ dotnet build src/App.vbproj
 started=()
 cleanup() {
     for pid in "${started[@]}"; do kill "$pid" 2>/dev/null || true; done
-    [ -n "${stop_cluster:-}" ] && pg_ctlcluster "$stop_cluster" stop
+    if [ -n "${stop_cluster:-}" ]; then pg_ctlcluster $stop_cluster stop; fi
 }
 trap cleanup EXIT
 trap 'exit 130' INT TERM
