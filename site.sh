@@ -63,6 +63,7 @@ http {
     server {
         listen 127.0.0.1:$PORT;
         root $ROOT/src;
+        charset utf-8;
         location ~ ^/(css|node_modules)/ { }
         location / {
             include /etc/nginx/fastcgi_params;
