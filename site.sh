@@ -27,11 +27,8 @@ cleanup() {
 trap cleanup EXIT
 trap 'exit 130' INT TERM
 
+[ -n "$(pg_lsclusters -h)" ] || pg_createcluster "$(ls /usr/lib/postgresql | sort -n | tail -n 1)" main
 cluster=$(pg_lsclusters -h | head -n 1 | awk '{print $1 " " $2}')
-if [ -z "$cluster" ]; then
-    pg_createcluster "$(ls /usr/lib/postgresql | sort -n | tail -n 1)" main
-    cluster=$(pg_lsclusters -h | head -n 1 | awk '{print $1 " " $2}')
-fi
 if ! pg_lsclusters -h | grep -q online; then
     pg_ctlcluster $cluster start
     stop_cluster=$cluster
