@@ -125,8 +125,8 @@ Partial Public Class BloodBank_MonthlyInputView
             Else
                 rptMIs.DataSource = (New DataTable)
                 rptMIs.DataBind()
-                If DRPmonth.SelectedValue = 0 Then
-                    _genFun.RunScript(Me, "$('#btnAdd').show();", True)
+                If DRPmonth.SelectedValue = 0 OrElse _bankBLL.CheckMIexist(DRPmonth.SelectedValue, DRPyear.SelectedValue, Trim(Session("HoCode"))) > 0 Then
+                    _genFun.RunScript(Me, "$('#btnAdd').hide();", True)
                 Else
                     _genFun.RunScript(Me, "$('#btnAdd').show();", True)
                 End If

@@ -80,10 +80,12 @@ Public Class MonthlyInputViewTests
 
         page.Click("btnRptrSearch", "4")
         Assert.Empty(page.ReportIDs()) ' report 4 is hospital H002's
+        Assert.False(page.AddLinkShown()) ' no report can be added for the month "All"
 
         page.Choose("DRPstockperiod", $"3{ThisYear}")
         page.Click("btnRptrSearch", "2")
         Assert.Empty(page.ReportIDs()) ' report 2 is of March last year
+        Assert.False(page.AddLinkShown()) ' March this year has its input, report 1
     End Sub
 
     <Fact>
