@@ -56,8 +56,7 @@ Partial Public Class BloodBank_MonthlyInputView
         DRPyear.SelectedValue = Now.Year
 
         Dim _bankBLL As New BloodBankBLL()
-        Dim dtPeriods = New DataTable
-        dtPeriods = _bankBLL.GetStockPeriod(Trim(Session("HoCode")))
+        Dim dtPeriods = _bankBLL.GetStockPeriod(Trim(Session("HoCode")))
         ' DataBind replaces the items, so "All" is inserted only after binding. Clearing first
         ' keeps repeated calls from stacking rows.
         DRPstockperiod.Items.Clear()
@@ -114,8 +113,7 @@ Partial Public Class BloodBank_MonthlyInputView
 
         Try
             Dim _bankBLL As New BloodBankBLL
-            Dim dtReports As New DataTable
-            dtReports = _bankBLL.GetExistingMIs(DRPmonth.SelectedValue, DRPyear.SelectedValue, reportID, Trim(Session("HoCode")))
+            Dim dtReports = _bankBLL.GetExistingMIs(DRPmonth.SelectedValue, DRPyear.SelectedValue, reportID, Trim(Session("HoCode")))
             If dtReports.Rows.Count > 0 Then
                 rptMIs.DataSource = dtReports
                 rptMIs.DataBind()
